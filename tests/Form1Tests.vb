@@ -69,11 +69,7 @@ Public Class Form1Tests
         WaitFor(Function() form.SampCount >= readings)
     End Sub
 
-    Private ReadOnly Property SaveQuestion As String
-        Get
-            Return "データ測定を終了しました。" & vbCrLf & "測定データをCSV形式で保存しますか？"
-        End Get
-    End Property
+    Private Const SaveQuestion As String = "データ測定を終了しました。" & vbCrLf & "測定データをCSV形式で保存しますか？"
 
     <Fact>
     Public Sub Start_OpensWithDefaultsAndOnlyInitialiseAndExitEnabled()
