@@ -62,17 +62,12 @@ Public Class AxPCIGPIBAX
 
     Public Function gpwrt(ByVal address As String, ByVal text As String) As Integer
         If Not Answers(address) Then Return TimeoutStatus
-        Dim command As String = text.TrimEnd(ChrW(0), " "c, ControlChars.Cr, ControlChars.Lf)
-        Dim argument As String = ""
-        Dim space As Integer = command.IndexOf(" "c)
-        If space > 0 Then
-            argument = command.Substring(space + 1).Trim()
-            command = command.Substring(0, space)
-        End If
+        Dim parts As String() = text.Split(New Char() {" "c}, 2)
+        Dim argument As String = If(parts.Length > 1, parts(1), "")
         reply = Nothing
-        Select Case command.ToUpperInvariant()
+        Select Case parts(0)
             Case ":FUNC"
-                func = argument.ToUpperInvariant()
+                func = argument
             Case ":FUNC?"
                 reply = func
             Case ":GATE:TIME"
@@ -95,7 +90,7 @@ Public Class AxPCIGPIBAX
     End Function
 
     Private Shared Function Answers(ByVal address As String) As Boolean
-        Return address IsNot Nothing AndAlso address.Trim() = CounterAddress
+        Return Trim(address) = CounterAddress
     End Function
 
     ' +1E-1 for 0.1, +1E+0 for 1, +1E+1 for 10.
