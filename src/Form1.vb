@@ -151,10 +151,8 @@ Friend Class Form1
 
         ' Select Case True runs the first branch whose Checked is True. The buttons in one group
         ' are exclusive and Form1_Load checks a default, so exactly one command is chosen.
-        Dim Result36 As Boolean
-        Result36 = True
         '測定要素設定コマンド出力
-        Select Case Result36
+        Select Case True
             Case FINA.Checked
                 TxBuf = ":FUNC FINA"
             Case PER.Checked
@@ -194,12 +192,10 @@ Friend Class Form1
         End If
 
 
-        Dim Result120 As Boolean
-        Result120 = True
         '測定時間設定コマンド出力
         TxBuf = New String(Chr(0), 256)
 
-        Select Case Result120
+        Select Case True
             Case GATE01s.Checked
                 TxBuf = ":GATE:TIME 0.1"
             Case GATE1s.Checked
@@ -266,10 +262,8 @@ Friend Class Form1
 		MeasureStop.Enabled = False
 
 		'データ保存するか選択
-        Dim Result148 As Boolean
-        Result148 = True
 		' The save prompt appears only when CsvOn is checked.
-		Select Case Result148
+		Select Case True
             Case CsvOn.Checked
                 SoWhat = CShort(MsgBox("データ測定を終了しました。" & vbCrLf & "測定データをCSV形式で保存しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question))
                 If SoWhat = MsgBoxResult.Yes Then
@@ -312,7 +306,6 @@ Friend Class Form1
 
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 
-        Dim Result56 As Boolean
         ' SampCount indexes RxData, so stored readings occupy entries 0 to 999. At 1000 the timer
         ' stops and the stop routine runs.
         If SampCount < 1000 Then
@@ -340,8 +333,7 @@ Friend Class Form1
                 Measure.Text = RxBuf
             End If
 
-            Result56 = True
-            Select Case Result56
+            Select Case True
                 Case CsvOn.Checked
                     'データを1000個まで取り込む
                     RcvData = Val(RxBuf)
