@@ -253,7 +253,7 @@ Friend Class Form1
     End Sub
 
 	Private Sub MeasureStop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MeasureStop.Click
-        Dim SoWhat As Short
+        Dim Answer As Short
 
 		'タイマーストップ
 		Timer1.Enabled = False
@@ -265,8 +265,8 @@ Friend Class Form1
 		' The save prompt appears only when CsvOn is checked.
 		Select Case True
             Case CsvOn.Checked
-                SoWhat = CShort(MsgBox("データ測定を終了しました。" & vbCrLf & "測定データをCSV形式で保存しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question))
-                If SoWhat = MsgBoxResult.Yes Then
+                Answer = CShort(MsgBox("データ測定を終了しました。" & vbCrLf & "測定データをCSV形式で保存しますか？", MsgBoxStyle.YesNo + MsgBoxStyle.Question))
+                If Answer = MsgBoxResult.Yes Then
                     MyFileSave()
                 Else
                     'リターン又は最初にもどる(ここには何もない)
