@@ -285,7 +285,7 @@ Friend Class Form1
 
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' SC-7206 GPIB ｱﾄﾞﾚｽ = 7
-        GpAdrsBuf = CStr(7) 'SC-7206 GPIB ｱﾄﾞﾚｽ
+        GpAdrsBuf = "7" 'SC-7206 GPIB ｱﾄﾞﾚｽ
         SC7206GpAddress.Text = GpAdrsBuf
         ' PCI-GPIB　GPIBアドレス = 1
         MyGpibAdrs = 1  'PCI-GPIB ｱﾄﾞﾚｽ
@@ -341,7 +341,7 @@ Friend Class Form1
                     ' SampCount stays at 0, so polling never reaches the 1000 limit and runs until
                     ' stopped.
                     RxData(SampCount) = RcvData
-                    SampCount = SampCount + CShort(1)
+                    SampCount = SampCount + 1
                     Com.Text = "データ取込み回数：" & CStr(SampCount)
             End Select
         Else
